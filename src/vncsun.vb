@@ -1,0 +1,38 @@
+Public Class vncsun
+    Public vncmac As String
+    Public Sub New()
+
+        ' Copied once here; Button1 rereads Form1.mac on each click instead.
+        vncmac = Form1.mac
+        InitializeComponent()
+    End Sub
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim a = "cmd /C c:\ext\rsh.exe "
+        Dim ip = "192.168.0.84"
+        Dim user = " -l root "
+        Dim cmd = "vnc "
+        Dim port = "1200"
+        Dim mac = LCase(Replace(Form1.mac, ":", ""))
+        ' Only letters and digits reach the rsh command line.
+        mac = New String((mac & "").Where(AddressOf Char.IsLetterOrDigit).ToArray())
+        Shell(a & ip & user & cmd & mac, 0)
+        ' The string converts to 1200 ms, giving the service time to start before the viewer
+        ' connects.
+        Threading.Thread.Sleep(port)
+        Shell("C:\Program Files\UltraVNC\vncviewer.exe " & ip, 2)
+
+
+        lekerdezes.Close()
+
+    End Sub
+
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        vncmac = LCase((Replace(vncmac, ":", "")))
+        Sunkilovo.Show()
+        Sunkilovo.TextBox1.Text = vncmac
+        lekerdezes.Close()
+        Me.Close()
+
+    End Sub
+End Class
