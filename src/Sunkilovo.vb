@@ -185,7 +185,7 @@ Public Class Sunkilovo
             SplitLine = lines2(w_line).ToString
             ' Tab-separated fields. The limit of 4 keeps any further tabs inside the last field.
             ' Values(1) is not used.
-            Dim Values() As String = Split(SplitLine, vbHorizontalTab, 4)
+            Dim Values() As String = Split(SplitLine, vbTab, 4)
             dbs = Values(0).ToString
             ' Keeps the whole first field minus the "pseudo." prefix, including any leading line
             ' feed. vnc later reads 12 characters from its second character.

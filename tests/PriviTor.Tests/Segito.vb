@@ -1,0 +1,71 @@
+Imports System.Reflection
+
+''' <summary>
+''' Helpers that drive the program's forms as a user does.
+''' </summary>
+Friend Module Segito
+    Private Const Rejtett As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+
+    ''' <summary>The program's default form instances, as its own code reaches them.</summary>
+    Public ReadOnly Property Urlapok As Global.PriviTor.My.MyProject.MyForms
+        Get
+            Return Global.PriviTor.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Runs the action, answers each message box it opens with the given button and returns
+    ''' the messages' texts.
+    ''' </summary>
+    Public Function Uzenetek(ByVal tennivalo As Action, Optional ByVal valasz As DialogResult = DialogResult.OK) As List(Of String)
+        Dim szovegek As New List(Of String)
+        Dim ora As New Timer With {.Interval = 50}
+        AddHandler ora.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                         szovegek.Add(CStr(f.GetType().GetField("msgbox_text", Rejtett).GetValue(f)))
+                                         f.DialogResult = valasz
+                                     End If
+                                 Next
+                             End Sub
+        ora.Start()
+        Try
+            tennivalo()
+        Finally
+            ora.Dispose()
+        End Try
+        Return szovegek
+    End Function
+
+    ''' <summary>Raises a control's event through its protected On... method, as input does.</summary>
+    Public Sub Esemeny(ByVal c As Control, ByVal metodus As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(metodus, Rejtett, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    Public Sub Billentyu(ByVal c As Control, ByVal k As Keys)
+        Esemeny(c, "OnKeyDown", New KeyEventArgs(k))
+    End Sub
+End Module
+
+''' <summary>
+''' Each test ends closing what it opened.
+''' </summary>
+Public MustInherit Class UrlapTeszt
+    Protected Const Licenc As String = "c:\Program Files\MelnezoSM\Sec\Melnezo.chr"
+
+    <TearDown>
+    Public Sub Bezaras()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        ' Application.Exit leaves a quit request behind that would end the next message box.
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types the right password into the login, as a new user does.</summary>
+    Protected Sub Belepes()
+        Urlapok.login.Show()
+        Urlapok.login.TextBox1.Text = "galaxis"
+        Billentyu(Urlapok.login.TextBox1, Keys.Enter)
+    End Sub
+End Class
