@@ -28,11 +28,32 @@ kijelzon() {
     "$@"
 }
 
+# Lays the stand-ins of stubs/ out in the current folder where the program calls them: each
+# outside program under its flat name with backslashes and under the same path as folders (VB's
+# Shell), the ones that Process.Start calls under /Program Files/ with a trailing space, and cmd
+# on the PATH.
+allasok() {
+    local hely cel
+    for hely in 'c:\ext\rsh.exe' 'c:\ext\rsh' 'c:\ext\putty.exe' 'C:\Program Files\UltraVNC\vncviewer.exe'; do
+        case "$hely" in *rsh*) cel=$top/stubs/rsh ;; *) cel=$top/stubs/viewer ;; esac
+        ln -sfn "$cel" "$hely"
+        mkdir -p "$(dirname "${hely//\\//}")"
+        ln -sfn "$cel" "${hely//\\//}"
+    done
+    mkdir -p "/Program Files/MelnezoSM/Work" "/Program Files/UltraVNC" bin
+    ln -sfn "$top/stubs/viewer" "/Program Files/MelnezoSM/Work/vncviewer.exe "
+    ln -sfn "$top/stubs/rsh" "/Program Files/MelnezoSM/Work/rsh.exe "
+    ln -sfn "$top/stubs/viewer" "/Program Files/UltraVNC/vncviewer.exe "
+    ln -sfn "$top/stubs/cmd" bin/cmd
+    export PATH=$PWD/bin:$PATH
+}
+
 case "$1" in
 start)
     adatbazis
     dotnet build src/PriviTor.vbproj -nologo -v q
     mkdir -p work && cd work
+    allasok
     kijelzon mono "$top/src/bin/Debug/net48/PriviTor.exe"
     ;;
 test)
@@ -40,9 +61,11 @@ test)
     mariadb < tests/leltar_teszt.sql
     dotnet build tests/PriviTor.Tests/PriviTor.Tests.vbproj -nologo -v q
     rm -rf tests/work && mkdir -p tests/work && cd tests/work
+    allasok
     csomagok=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
     kijelzon mono "$csomagok/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" \
-        "$top/tests/PriviTor.Tests/bin/Debug/net48/PriviTor.Tests.dll" --result=eredmeny.xml | tee konzol.txt
+        "$top/tests/PriviTor.Tests/bin/Debug/net48/PriviTor.Tests.dll" --result=eredmeny.xml > konzol.txt || true
+    cat konzol.txt
     grep -o 'Test Count: [0-9]*, Passed: [0-9]*, Failed: [0-9]*' konzol.txt |
         sed 's/.*Passed: \([0-9]*\), Failed: \([0-9]*\)/\1 passed, \2 failed/'
     grep -q 'Overall result: Passed' konzol.txt

@@ -43,7 +43,7 @@ Public Class Sunkilovo
         DataGridView1.Columns.Add("1", "Utku")
         DataGridView1.Columns.Add("1", "Disp. ID.")
         ' összteríteni a nyomtatók listázást
-        WebBrowser1.Navigate("http://192.168.0.84:631/printers/")
+        WebBrowser1.Navigate("http://" & My.Settings.sundebian & ":631/printers/")
 
         ' *** Betöltő ***
         Call betolto()
@@ -84,7 +84,7 @@ Public Class Sunkilovo
         Dim id As String
         Dim lampshell As Integer
         _user = " -l root "
-        remotehost = "192.168.0.84"
+        remotehost = My.Settings.sundebian
         shellcommand = "c:\ext\rsh.exe "
         id = "/opt/SUNWut/sbin/utsession -k -d "
         Dim kilo As String
@@ -142,7 +142,7 @@ Public Class Sunkilovo
         Dim command2 As String
         Dim command As String
 
-        remotehost = "192.168.0.84"
+        remotehost = My.Settings.sundebian
         shellcommand = "c:\ext\rsh.exe "
         options = " -l root "
         _user = "x11vnc -auth /var/lib/gdm/:"
@@ -168,7 +168,7 @@ Public Class Sunkilovo
 
 
         ' Megnyitjuk a sub betöltés a listát, si feltölti hordozható változóba.
-        streamer = File.OpenText("\\192.168.0.84\samba\sunlist.txt")
+        streamer = File.OpenText("\\" & My.Settings.sundebian & "\samba\sunlist.txt")
         Dim listazas As String = streamer.ReadToEnd()
         Dim separators2(0) As Char
         separators2(0) = vbCr
@@ -346,9 +346,9 @@ Public Class Sunkilovo
         If Not IsShellToken(Mid(vncmac, 2, 12)) Then Exit Sub
 
         ' Windows alatt, a listaz script mindent nekem ad!!!!
-        Shell("c:\ext\rsh 192.168.0.84 -l root vnc " & Strings.Mid(vncmac, 2, 12), vbHide)
+        Shell("c:\ext\rsh " & My.Settings.sundebian & " -l root vnc " & Strings.Mid(vncmac, 2, 12), vbHide)
         System.Threading.Thread.Sleep(1200)
-        Shell("C:\Program Files\UltraVNC\vncviewer.exe 192.168.0.84")
+        Shell("C:\Program Files\UltraVNC\vncviewer.exe " & My.Settings.sundebian)
 
     End Sub
     ''' <summary>
@@ -372,14 +372,14 @@ Public Class Sunkilovo
         Dim kill As String
 
         options = " -l root "
-        remotehost = "192.168.0.84"
+        remotehost = My.Settings.sundebian
         shellcommand = "cmd /C c:\ext\rsh.exe "
 
         lampshell = MsgBox("Újraindítod az UTPARALELLD szolgáltatást?", vbCritical + vbOKCancel + vbQuestion, "UTPARALELLD újraindítása")
         kill = "/!WORK/melnezo/paraleld.sh"
         If lampshell = MsgBoxResult.Ok Then
             ' The script only runs after OK. Shell does not wait for it.
-            Shell("c:\ext\rsh 192.168.0.84 -l root " & kill, vbHide)
+            Shell("c:\ext\rsh " & My.Settings.sundebian & " -l root " & kill, vbHide)
 
         ElseIf lampshell = MsgBoxResult.Cancel Then
             ' Ha megszakít
@@ -498,7 +498,7 @@ Public Class Sunkilovo
         End Try
         ' Runs even when the query failed. jelszo then holds whatever it held before, empty at
         ' first.
-        Shell("c:\ext\putty.exe 192.168.0.84 -l root -pw " & jelszo, AppWinStyle.NormalFocus)
+        Shell("c:\ext\putty.exe " & My.Settings.sundebian & " -l root -pw " & jelszo, AppWinStyle.NormalFocus)
 
     End Sub
 

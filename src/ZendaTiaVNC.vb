@@ -4,7 +4,7 @@ Public Class ZendaTiaVNC
     Dim Serverstring2 As String = "Server=" + Form1.sqlszerverip + ";User Id=<DB_USER>;Password=<DB_PASSWORD>;Database=leltar"
     Dim logFile As System.IO.FileStream
     Dim vncjelszo As String = "<VNC_PASSWORD>"
-    Dim sundebian As String = "192.168.0.84"
+    Dim sundebian As String = My.Settings.sundebian
 
     Public osztaly As String = ""
     Public helyseg As String = ""
@@ -231,10 +231,10 @@ Public Class ZendaTiaVNC
         Threading.Thread.Sleep(vncs_wait2)
         Dim vncviewer As New ProcessStartInfo
         vncviewer.FileName = ("c:\Program Files\MelnezoSM\Work\rsh.exe ")
-        ' The relay address here is written out and matches sundebian. Both must name the same
-        ' host. The MAC is sent lowercase without colons, so 00:1A:2B:3C:4D:5E becomes
+        ' The relay is sundebian, the same host the viewer connects to below. The MAC is sent
+        ' lowercase without colons, so 00:1A:2B:3C:4D:5E becomes
         ' 001a2b3c4d5e.
-        vncviewer.Arguments = "192.168.0.84  -l root vnc " & LCase(Replace(mac2, ":", ""))
+        vncviewer.Arguments = sundebian & "  -l root vnc " & LCase(Replace(mac2, ":", ""))
         vncviewer.WindowStyle = ProcessWindowStyle.Hidden
         System.Diagnostics.Process.Start(vncviewer)
         ' The pause comes between the relay command and the viewer connecting to the relay.

@@ -236,7 +236,7 @@ Public Class lekerdezes
                     vncp = LCase(Replace(vncp, ":", ""))
 
                     rshp = "cmd /C c:\ext\rsh.exe "
-                    IPP = "192.168.0.84"
+                    IPP = My.Settings.sundebian
                     vncsx = " -l root "
                     vncprogsx = "vnc "
                     a = "1200"

@@ -8,7 +8,7 @@ Public Class vncsun
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim a = "cmd /C c:\ext\rsh.exe "
-        Dim ip = "192.168.0.84"
+        Dim ip = My.Settings.sundebian
         Dim user = " -l root "
         Dim cmd = "vnc "
         Dim port = "1200"

@@ -48,6 +48,15 @@ Namespace My
                 Return CType(Me("sqlszerverip"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>  _
+        Public ReadOnly Property sundebian() As String
+            Get
+                Return CType(Me("sundebian"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -45,6 +45,34 @@ Friend Module Segito
     Public Sub Billentyu(ByVal c As Control, ByVal k As Keys)
         Esemeny(c, "OnKeyDown", New KeyEventArgs(k))
     End Sub
+
+    ''' <summary>
+    ''' The stand-ins' log in the working folder, once it holds the text or after five seconds:
+    ''' the outside programs run on their own.
+    ''' </summary>
+    Public Function Naplo(ByVal varva As String) As String
+        Dim szoveg As String = ""
+        For i = 1 To 50
+            If File.Exists("stubs.log") Then szoveg = File.ReadAllText("stubs.log")
+            If szoveg.Contains(varva) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return szoveg
+    End Function
+
+    ''' <summary>
+    ''' How many times the text stands in the log, once it stands there as often as expected or
+    ''' after five seconds.
+    ''' </summary>
+    Public Function Hanyszor(ByVal varva As String, ByVal darab As Integer) As Integer
+        Dim szam As Integer
+        For i = 1 To 50
+            szam = Naplo(varva).Split({varva}, StringSplitOptions.None).Length - 1
+            If szam >= darab Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return szam
+    End Function
 End Module
 
 ''' <summary>
