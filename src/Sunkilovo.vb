@@ -188,7 +188,7 @@ Public Class Sunkilovo
             Dim Values() As String = Split(SplitLine, vbTab, 4)
             dbs = Values(0).ToString
             ' Keeps the whole first field minus the "pseudo." prefix, including any leading line
-            ' feed. vnc later reads 12 characters from its second character.
+            ' feed. vnc later reads its last 12 characters.
             mac = Replace(dbs, "pseudo.", "")
             If w_line = 0 Then
                 ' Lines are split on CR alone, so every line after the first still starts with the
@@ -331,8 +331,8 @@ Public Class Sunkilovo
 
         streamer.Close()
 
-        ' Counts every piece of the split text.
-        ToolStripStatusLabel1.Text = lines2.Length.ToString & " darab Sun kliens van bejelentkezve"
+        ' Counts the listed lines: the piece after the last CR is not listed.
+        ToolStripStatusLabel1.Text = (lines2.Length - 1).ToString & " darab Sun kliens van bejelentkezve"
         Call kereses()
 
         '*** Kereső ***
@@ -343,10 +343,10 @@ Public Class Sunkilovo
     ''' </summary>
     Sub vnc()
         '*** VNC bejelentkezés ***
-        If Not IsShellToken(Mid(vncmac, 2, 12)) Then Exit Sub
+        If Not IsShellToken(Strings.Right(vncmac, 12)) Then Exit Sub
 
         ' Windows alatt, a listaz script mindent nekem ad!!!!
-        Shell("c:\ext\rsh " & My.Settings.sundebian & " -l root vnc " & Strings.Mid(vncmac, 2, 12), vbHide)
+        Shell("c:\ext\rsh " & My.Settings.sundebian & " -l root vnc " & Strings.Right(vncmac, 12), vbHide)
         System.Threading.Thread.Sleep(1200)
         Shell("C:\Program Files\UltraVNC\vncviewer.exe " & My.Settings.sundebian)
 

@@ -67,7 +67,7 @@ Public Class ZendaTiaVNC
     Sub vncstart()
         Dim vncviewer As New ProcessStartInfo
         vncviewer.FileName = ("c:\Program Files\MelnezoSM\Work\vncviewer.exe ")
-        vncviewer.Arguments = (ip2 & " -password " & vncjelszo)
+        vncviewer.Arguments = (ip2 & " -password " & passw)
         vncviewer.WindowStyle = ProcessWindowStyle.Hidden
         System.Diagnostics.Process.Start(vncviewer)
         ipvolt = False

@@ -32,6 +32,7 @@ Public Class SunkilovoTests
         Dim sor = s.DataGridView1.Rows(0).Cells.Cast(Of DataGridViewCell).Where(Function(c) c.ColumnIndex <> 6).Select(Function(c) CStr(c.Value))
         Assert.That(sor, [Is].EqualTo({"Decentrum", "Dec", "Pince", "Adó", "7", "st9004", "127.0.0.12", "12"}))
         Assert.That(Naplo(""), Does.Contain("rsh 127.0.0.1 /!WORK/melnezo/list.sh"))
+        Assert.That(s.ToolStripStatusLabel1.Text, [Is].EqualTo("3 darab Sun kliens van bejelentkezve"))
     End Sub
 
     <Test>
@@ -75,14 +76,15 @@ Public Class SunkilovoTests
     <Test>
     Public Sub VncGombEsDuplaKattintasAKliensreKapcsol()
         Dim s = Megnyitas()
-        Kijeloles(s, "st9005")
+        ' The client on the list's first line.
+        Kijeloles(s, "st9003")
         s.Button5.PerformClick()
-        Assert.That(Naplo("rsh 127.0.0.1 vnc 0003ba000003"), Does.Contain("rsh 127.0.0.1 vnc 0003ba000003"))
+        Assert.That(Naplo("vncviewer"), Does.Contain("rsh 127.0.0.1 vnc 0003ba000001" & vbLf))
         Assert.That(Naplo("C:/Program Files/UltraVNC/vncviewer.exe 127.0.0.1"), Does.Contain("C:/Program Files/UltraVNC/vncviewer.exe 127.0.0.1"))
 
         Kijeloles(s, "st9004")
         Esemeny(s.DataGridView1, "OnCellMouseDoubleClick", New DataGridViewCellMouseEventArgs(0, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)))
-        Assert.That(Naplo("vnc 0003ba000002"), Does.Contain("rsh 127.0.0.1 vnc 0003ba000002"))
+        Assert.That(Naplo("vnc 0003ba000002"), Does.Contain("rsh 127.0.0.1 vnc 0003ba000002" & vbLf))
     End Sub
 
     <Test>

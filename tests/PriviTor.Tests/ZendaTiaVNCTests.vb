@@ -28,6 +28,15 @@ Public Class ZendaTiaVNCTests
     End Sub
 
     <Test>
+    Public Sub BeirtJelszotKapjaAViewer()
+        Urlapok.ZendaTiaVNC.Show()
+        Urlapok.ZendaTiaVNC.CheckBox1.Checked = False
+        Urlapok.ZendaTiaVNC.TextBox1.Text = "titok"
+        Kapcsolodas("pc9001")
+        Assert.That(Naplo(Viewer), Does.Contain(Viewer & "127.0.0.1 -password titok"))
+    End Sub
+
+    <Test>
     Public Sub SunKliensAzAtjatszoSzerverenAt()
         Assert.That(Kapcsolodas("st9004"), [Is].Empty)
         Dim kimenet = Naplo("UltraVNC")
