@@ -39,7 +39,6 @@ Public Class LoginTests
 
     <Test>
     Public Sub SerultLicencKetUzenetutanKilep()
-        Directory.CreateDirectory("c:\Program Files\MelnezoSM\Sec")
         File.WriteAllText(Licenc, "serult")
         Dim login = Urlapok.login
         Dim szovegek = Uzenetek(Sub() login.Show())
