@@ -46,7 +46,7 @@ Public Class lekerdezes
 
     Public Sub lekerdez()
         ' The 180 leading spaces push the caption rightwards on the wide title bar.
-        Me.Text = Space(180) & pcinf & " Gép leltár adatai"
+        Me.Text = Space(180) & Form1.pcinf & " Gép leltár adatai"
         DataGridView1.DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopCenter
         DataGridView1.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 

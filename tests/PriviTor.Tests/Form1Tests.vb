@@ -14,6 +14,7 @@ Public Class Form1Tests
         Dim sor = Urlapok.lekerdezes.DataGridView1.Rows(0)
         Assert.That(sor.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)), [Is].EqualTo(
             {"Online", "Csepel", "E", "2", "Informatika", "101", "pc9001", "PC", "127.0.0.1", "00:11:22:33:44:55", "Samsung 19", "mo9001", "HP LaserJet", "uc9001"}))
+        Assert.That(Urlapok.lekerdezes.Text.Trim(), [Is].EqualTo("pc9001 Gép leltár adatai"))
     End Sub
 
     <Test>
