@@ -93,7 +93,7 @@ Public Class Sunkilovo
         kilo = DataGridView1.CurrentRow.Cells(8).Value.ToString.Trim()
         If Not IsShellToken(kilo) Then Exit Sub
 
-        lampshell = MsgBox("Kedves Gazdám! " + vbNewLine + "A " + DataGridView1.CurrentRow.Cells(5).Value.ToString + " kilövésére várom az utasítást!", vbOKCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Törlés")
+        lampshell = MsgBox("Kedves Gazdám! " + vbNewLine + "A " + DataGridView1.CurrentRow.Cells(5).Value.ToString + " kilövésére várom az utasítást!", vbOKCancel + MsgBoxStyle.Critical, "Törlés")
 
         If lampshell = MsgBoxResult.Ok Then
             Shell(shellcommand & remotehost & _user & id & kilo, AppWinStyle.MinimizedFocus)
@@ -150,9 +150,9 @@ Public Class Sunkilovo
         kill = "/!WORK/melnezo/list.sh"
         command = "rm /samba/sunlist.txt"
 
-        ' Shell returns without waiting for list.sh to finish. The pause below, 101 steps of 10 ms
-        ' on the UI thread, is the only wait before the list file is opened.
-        Shell(shellcommand & remotehost & options & kill, AppWinStyle.MinimizedFocus)
+        ' Shell waits for list.sh to finish writing the list before the list file is opened. The
+        ' pause below, 101 steps of 10 ms on the UI thread, follows it.
+        Shell(shellcommand & remotehost & options & kill, AppWinStyle.MinimizedFocus, True)
 
         ' A ProgresBarral megváratjuk ammig a Sun Szervren feltölt és felcsatolja!
         ProgressBar1.Visible = True
@@ -199,6 +199,9 @@ Public Class Sunkilovo
             End If
             ' infomát felosztja
             On Error Resume Next
+            ' A missing field or database row leaves its column empty, not the previous line's.
+            ipcim = "" : dispid = ""
+            telephely = "" : epulet = "" : emelet = "" : osztaly = "" : helyseg = "" : pcinf = ""
             ipcim = Values(2).ToString
             dispid = Values(3).ToString
             '*** Mac összefűzés (a két féle megjelenítés miatt)

@@ -130,12 +130,14 @@ Public Class ZendaTiaVNC
                     pcinf = Reader.GetString("gepinfserial")
                 End While
                 Reader.Close()
-                Form1.connection_leltar.Close()
 
 
             Catch ex As Exception
 
                 MsgBox(ex.Message)
+            Finally
+                ' Closed after a failed lookup too, so the next lookup can open it again.
+                Form1.connection_leltar.Close()
             End Try
             ' mac2 was cleared above, so an empty result or a failed query ends here as "no
             ' match".
@@ -143,7 +145,14 @@ Public Class ZendaTiaVNC
                 MsgBox("Nincs találat")
 
             Else
-                If My.Computer.Network.Ping(ip2) Then
+                ' A ping that fails on the address itself, such as a name that cannot be resolved,
+                ' counts as unreachable.
+                Dim elerheto As Boolean
+                Try
+                    elerheto = My.Computer.Network.Ping(ip2)
+                Catch ex As Exception
+                End Try
+                If elerheto Then
                     ' Type codes from the database become labels. Only code 5 takes the relay
                     ' path.
                     Select Case geptipus

@@ -53,8 +53,14 @@ Public Class lekerdezes
         DataGridView1.DefaultCellStyle.SelectionForeColor = Color.Black
 
         ' The ping runs on the UI thread, so the window waits for a reply or a timeout. The
-        ' selection colour marks the row green when online and red when offline.
-        If (My.Computer.Network.Ping(Form1.ip)) Then
+        ' selection colour marks the row green when online and red when offline. A ping that fails
+        ' on the address itself, such as a name that cannot be resolved, counts as offline.
+        Dim elerheto As Boolean
+        Try
+            elerheto = My.Computer.Network.Ping(Form1.ip)
+        Catch ex As Exception
+        End Try
+        If (elerheto) Then
             allapot = "Online"
             DataGridView1.DefaultCellStyle.SelectionBackColor = Color.FromArgb(152, 251, 152)
         Else

@@ -34,9 +34,12 @@ Public Class Form1Tests
         Assert.That(Urlapok.Sunkilovo.Visible)
         form1.Button4.PerformClick()
         Assert.That(Urlapok.ujdonsagok.RichTextBox1.Text, Does.StartWith("Melnezo QL 2012 újdonságai"))
-        ' The splash closes itself once it has shown Form1 again.
+        ' The splash stays on the screen while it waits, then closes itself once it has shown
+        ' Form1 again.
         Dim splash = Urlapok.inditokepernyo
         form1.Button5.PerformClick()
+        Assert.That(splash.Visible)
+        Varas(Function() splash.IsDisposed)
         Assert.That(splash.IsDisposed)
         Assert.That(form1.Visible)
 

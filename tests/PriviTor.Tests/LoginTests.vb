@@ -28,6 +28,9 @@ Public Class LoginTests
         Belepes()
         Assert.That(File.Exists(Licenc))
         Assert.That(Urlapok.login.Visible, [Is].False)
+        ' The splash shows while it waits, then Form1 comes.
+        Assert.That(Urlapok.inditokepernyo2.Visible)
+        Varas(Function() Urlapok.Form1.Visible)
         Assert.That(Urlapok.Form1.Visible)
 
         ' The next start finds the licence and goes straight to Form1.
@@ -49,6 +52,7 @@ Public Class LoginTests
     <Test>
     Public Sub VisszaallitottOraKilep()
         Belepes()
+        Varas(Function() Urlapok.Form1.Visible)
         Dim form1 = Urlapok.Form1
         Assert.That(Uzenetek(Sub() form1.datumellenorzes()), [Is].Empty)
 

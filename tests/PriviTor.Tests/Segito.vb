@@ -46,6 +46,15 @@ Friend Module Segito
         Esemeny(c, "OnKeyDown", New KeyEventArgs(k))
     End Sub
 
+    ''' <summary>Handles the window messages until the condition holds, or for five seconds.</summary>
+    Public Sub Varas(ByVal feltetel As Func(Of Boolean))
+        For i = 1 To 100
+            If feltetel() Then Exit For
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Next
+    End Sub
+
     ''' <summary>
     ''' The stand-ins' log in the working folder, once it holds the text or after five seconds:
     ''' the outside programs run on their own.

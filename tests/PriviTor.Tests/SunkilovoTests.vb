@@ -8,6 +8,7 @@ Public Class SunkilovoTests
                                              "0003ba000002" & vbTab & "127.0.0.12" & vbTab & "12" & vbLf &
                                              "0003ba000003" & vbTab & "127.0.0.13" & vbTab & "13" & vbLf)
         File.Delete("stubs.log")
+        Environment.SetEnvironmentVariable("RSH_LISTA_KESES", Nothing)
     End Sub
 
     Private Function Megnyitas() As Global.PriviTor.Sunkilovo
@@ -36,6 +37,15 @@ Public Class SunkilovoTests
     End Sub
 
     <Test>
+    Public Sub LeltarbanNemSzereploKliensUresHellyel()
+        File.WriteAllText("sunsessions.txt", "0003ba000001" & vbTab & "127.0.0.11" & vbTab & "11" & vbLf &
+                                             "0003ba0000ff" & vbTab & "127.0.0.99" & vbTab & "99" & vbLf)
+        Dim sor = Megnyitas().DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(8).Value) = "99")
+        Assert.That(sor.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).Take(6), [Is].EqualTo({"", "", "", "", "", ""}))
+        Assert.That(sor.Cells(7).Value, [Is].EqualTo("127.0.0.99"))
+    End Sub
+
+    <Test>
     Public Sub KeresesKijeloliAzElsoTalalatot()
         Dim s = Megnyitas()
         s.TextBox1.Text = "RAKT"
@@ -48,8 +58,11 @@ Public Class SunkilovoTests
     Public Sub FrissitesEsF5UjratoltEscEsKilepesBezar()
         Dim s = Megnyitas()
         File.WriteAllText("sunsessions.txt", "0003ba000002" & vbTab & "127.0.0.12" & vbTab & "12" & vbLf)
+        ' The list is read once the server has written it, however long that takes.
+        Environment.SetEnvironmentVariable("RSH_LISTA_KESES", "1.5")
         s.Button1.PerformClick()
         Assert.That(Oszlop(s, 5), [Is].EqualTo({"st9004"}))
+        Environment.SetEnvironmentVariable("RSH_LISTA_KESES", Nothing)
         File.Delete("sunsessions.txt")
         Billentyu(s.TextBox1, Keys.F5)
         Assert.That(s.DataGridView1.Rows.Count, [Is].EqualTo(0))

@@ -48,6 +48,8 @@ Public Class ZendaTiaVNCTests
     Public Sub CimKozvetlenulIsmeretlenSzamNincsTalalat()
         Assert.That(Kapcsolodas("192.0.2.1"), [Is].Empty)
         Assert.That(Naplo("192.0.2.1"), Does.Contain(Viewer & "192.0.2.1 -password"))
+        ' A prefix that no lookup knows fails, and the next lookup still reaches the database.
+        Assert.That(Kapcsolodas("xx1"), Has.Member("Nincs találat"))
         Assert.That(Kapcsolodas("pc0000"), [Is].EqualTo({"Nincs találat"}))
         Assert.That(File.ReadAllText(Elozmenyek), [Is].Empty)
     End Sub
