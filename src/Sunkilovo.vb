@@ -23,7 +23,7 @@ Public Class Sunkilovo
     ''' Errors here are skipped. This includes errors from betolto raised before it sets its own
     ''' handler.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Sunkilovo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         ' Feltölti a D_G_V oszlopait
         DataGridView1.Columns.Add("100", "Telephely")

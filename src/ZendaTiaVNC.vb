@@ -33,7 +33,7 @@ Public Class ZendaTiaVNC
     Dim disp As String
     Dim mac As String
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ZendaTiaVNC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Opacity = 100
         ' The prefilled text starts with "19" so a typed IP follows the direct-connect branch.
         Me.ComboBox1.Text = "192.168."
