@@ -229,15 +229,14 @@ Public Class ZendaTiaVNC
     End Sub
 
     ''' <summary>
-    ''' Thin clients are reached through the relay host. The string "1200" converts to 1200 ms for
-    ''' Sleep.
+    ''' Thin clients are reached through the relay host, with a 1200 ms pause before each start.
     ''' </summary>
     Sub sunvnc()
         Dim vncs_dos As String = "cmd /C c:\ext\rsh.exe "
         Dim vncs_t As String = " -l root "
         Dim vncs_v As String = "vnc "
-        Dim vncs_wait2 = "1200"
-        Threading.Thread.Sleep(vncs_wait2)
+        Dim varakozas = 1200
+        Threading.Thread.Sleep(varakozas)
         Dim vncviewer As New ProcessStartInfo
         vncviewer.FileName = ("c:\Program Files\MelnezoSM\Work\rsh.exe ")
         ' The relay is sundebian, the same host the viewer connects to below. The MAC is sent
@@ -247,7 +246,7 @@ Public Class ZendaTiaVNC
         vncviewer.WindowStyle = ProcessWindowStyle.Hidden
         System.Diagnostics.Process.Start(vncviewer)
         ' The pause comes between the relay command and the viewer connecting to the relay.
-        Threading.Thread.Sleep(vncs_wait2)
+        Threading.Thread.Sleep(varakozas)
         vncviewer.FileName = ("C:\Program Files\UltraVNC\vncviewer.exe ")
         vncviewer.Arguments = (sundebian)
         vncviewer.WindowStyle = ProcessWindowStyle.Hidden

@@ -219,7 +219,7 @@ Public Class lekerdezes
         Dim IPP As String
         Dim vncsx As String
         Dim vncprogsx As String
-        Dim a As String
+        Dim varakozas As Integer
         Dim vncprogs As String
 
         If geptipus2 = "SUN Kliens" Then
@@ -245,14 +245,14 @@ Public Class lekerdezes
                     IPP = My.Settings.sundebian
                     vncsx = " -l root "
                     vncprogsx = "vnc "
-                    a = "1200"
+                    varakozas = 1200
 
                     If ParancsBiztos(vncp) Then
                         Shell(rshp & IPP & vncsx & vncprogsx & vncp, vbHide)
                     End If
-                    ' The string "1200" converts to 1200 ms. Shell returns without waiting for
-                    ' rsh, so this pause is the only gap before the viewer starts.
-                    System.Threading.Thread.Sleep(a)
+                    ' Shell returns without waiting for rsh, so this 1200 ms pause is the only gap
+                    ' before the viewer starts.
+                    System.Threading.Thread.Sleep(varakozas)
                     Shell("C:\Program Files\UltraVNC\vncviewer.exe " & IPP, vbMinimizedFocus)
                     Me.Close()
                 Case Else

@@ -11,15 +11,14 @@ Public Class vncsun
         Dim ip = My.Settings.sundebian
         Dim user = " -l root "
         Dim cmd = "vnc "
-        Dim port = "1200"
+        Dim varakozas = 1200
         Dim mac = LCase(Replace(Form1.mac, ":", ""))
         ' Only letters and digits reach the rsh command line.
         mac = New String((mac & "").Where(AddressOf Char.IsLetterOrDigit).ToArray())
-        Shell(a & ip & user & cmd & mac, 0)
-        ' The string converts to 1200 ms, giving the service time to start before the viewer
-        ' connects.
-        Threading.Thread.Sleep(port)
-        Shell("C:\Program Files\UltraVNC\vncviewer.exe " & ip, 2)
+        Shell(a & ip & user & cmd & mac, vbHide)
+        ' 1200 ms give the service time to start before the viewer connects.
+        Threading.Thread.Sleep(varakozas)
+        Shell("C:\Program Files\UltraVNC\vncviewer.exe " & ip, vbMinimizedFocus)
 
 
         lekerdezes.Close()
