@@ -81,23 +81,23 @@ Public Class Sunkilovo
         Dim shellcommand As String
         Dim remotehost As String
         Dim _user As String
-        Dim id As String
-        Dim lampshell As Integer
+        Dim utsession As String
+        Dim valasz As Integer
         _user = " -l root "
         remotehost = My.Settings.sundebian
         shellcommand = "c:\ext\rsh.exe "
-        id = "/opt/SUNWut/sbin/utsession -k -d "
+        utsession = "/opt/SUNWut/sbin/utsession -k -d "
         Dim kilo As String
         ' Column 8 is "Disp. ID.". Only a value accepted by IsShellToken goes into the command
         ' line.
         kilo = DataGridView1.CurrentRow.Cells(8).Value.ToString.Trim()
         If Not IsShellToken(kilo) Then Exit Sub
 
-        lampshell = MsgBox("Kedves Gazdám! " + vbNewLine + "A " + DataGridView1.CurrentRow.Cells(5).Value.ToString + " kilövésére várom az utasítást!", vbOKCancel + MsgBoxStyle.Critical, "Törlés")
+        valasz = MsgBox("Kedves Gazdám! " + vbNewLine + "A " + DataGridView1.CurrentRow.Cells(5).Value.ToString + " kilövésére várom az utasítást!", vbOKCancel + MsgBoxStyle.Critical, "Törlés")
 
-        If lampshell = MsgBoxResult.Ok Then
-            Shell(shellcommand & remotehost & _user & id & kilo, AppWinStyle.MinimizedFocus)
-        ElseIf lampshell = MsgBoxResult.Cancel Then
+        If valasz = MsgBoxResult.Ok Then
+            Shell(shellcommand & remotehost & _user & utsession & kilo, AppWinStyle.MinimizedFocus)
+        ElseIf valasz = MsgBoxResult.Cancel Then
             Exit Sub
 
         End If
@@ -138,7 +138,7 @@ Public Class Sunkilovo
         Dim remotehost As String
         Dim id As String
         Dim nn As Integer
-        Dim kill As String
+        Dim listazo As String
         Dim command2 As String
         Dim command As String
 
@@ -147,12 +147,12 @@ Public Class Sunkilovo
         options = " -l root "
         _user = "x11vnc -auth /var/lib/gdm/:"
         id = ".Xauth -display :"
-        kill = "/!WORK/melnezo/list.sh"
+        listazo = "/!WORK/melnezo/list.sh"
         command = "rm /samba/sunlist.txt"
 
         ' Shell waits for list.sh to finish writing the list before the list file is opened. The
         ' pause below, 101 steps of 10 ms on the UI thread, follows it.
-        Shell(shellcommand & remotehost & options & kill, AppWinStyle.MinimizedFocus, True)
+        Shell(shellcommand & remotehost & options & listazo, AppWinStyle.MinimizedFocus, True)
 
         ' A ProgresBarral megváratjuk ammig a Sun Szervren feltölt és felcsatolja!
         ProgressBar1.Visible = True
@@ -371,24 +371,24 @@ Public Class Sunkilovo
         Dim shellcommand As String
         Dim remotehost As String
         Dim options As String
-        Dim lampshell As Integer
-        Dim kill As String
+        Dim valasz As Integer
+        Dim paraleld As String
 
         options = " -l root "
         remotehost = My.Settings.sundebian
         shellcommand = "cmd /C c:\ext\rsh.exe "
 
-        lampshell = MsgBox("Újraindítod az UTPARALELLD szolgáltatást?", vbCritical + vbOKCancel + vbQuestion, "UTPARALELLD újraindítása")
-        kill = "/!WORK/melnezo/paraleld.sh"
-        If lampshell = MsgBoxResult.Ok Then
+        valasz = MsgBox("Újraindítod az UTPARALELLD szolgáltatást?", vbCritical + vbOKCancel + vbQuestion, "UTPARALELLD újraindítása")
+        paraleld = "/!WORK/melnezo/paraleld.sh"
+        If valasz = MsgBoxResult.Ok Then
             ' The script only runs after OK. Shell does not wait for it.
-            Shell("c:\ext\rsh " & My.Settings.sundebian & " -l root " & kill, vbHide)
+            Shell("c:\ext\rsh " & My.Settings.sundebian & " -l root " & paraleld, vbHide)
 
-        ElseIf lampshell = MsgBoxResult.Cancel Then
+        ElseIf valasz = MsgBoxResult.Cancel Then
             ' Ha megszakít
         End If
 
-        If lampshell = MsgBoxResult.Cancel Then
+        If valasz = MsgBoxResult.Cancel Then
 
         End If
     End Sub

@@ -265,11 +265,11 @@ Public Class ZendaTiaVNC
         If ComboBox1.Items.Count > 9 Then
             ComboBox1.Items.RemoveAt(9)
         End If
-        Dim ii As String = ComboBox1.Text
+        Dim bejegyzes As String = ComboBox1.Text
         If ComboBox1.Items.IndexOf(ComboBox1.Text) <> -1 Then
             ComboBox1.Items.Remove(ComboBox1.Text)
         End If
-        ComboBox1.Items.Insert(0, ii)
+        ComboBox1.Items.Insert(0, bejegyzes)
 
         ' The file is deleted and rebuilt from the list. The load handler creates it when it is
         ' missing, so it exists here.

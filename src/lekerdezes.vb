@@ -214,11 +214,11 @@ Public Class lekerdezes
     Private Sub DataGridView1_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDoubleClick
 
         Dim tuzoltod As String = "PASSWORD_PLACEHOLDER"
-        Dim vncp As String
+        Dim vncmac As String
         Dim rshp As String
-        Dim IPP As String
-        Dim vncsx As String
-        Dim vncprogsx As String
+        Dim szerver As String
+        Dim felhasznalo As String
+        Dim vncparancs As String
         Dim varakozas As Integer
         Dim vncprogs As String
 
@@ -237,23 +237,23 @@ Public Class lekerdezes
                     Me.Close()
                 Case "SUN Kliens"
 
-                    vncp = Form1.mac
+                    vncmac = Form1.mac
                     ' Colons are removed and the text lowercased, so "00:1A:2B" becomes "001a2b".
-                    vncp = LCase(Replace(vncp, ":", ""))
+                    vncmac = LCase(Replace(vncmac, ":", ""))
 
                     rshp = "cmd /C c:\ext\rsh.exe "
-                    IPP = My.Settings.sundebian
-                    vncsx = " -l root "
-                    vncprogsx = "vnc "
+                    szerver = My.Settings.sundebian
+                    felhasznalo = " -l root "
+                    vncparancs = "vnc "
                     varakozas = 1200
 
-                    If ParancsBiztos(vncp) Then
-                        Shell(rshp & IPP & vncsx & vncprogsx & vncp, vbHide)
+                    If ParancsBiztos(vncmac) Then
+                        Shell(rshp & szerver & felhasznalo & vncparancs & vncmac, vbHide)
                     End If
                     ' Shell returns without waiting for rsh, so this 1200 ms pause is the only gap
                     ' before the viewer starts.
                     System.Threading.Thread.Sleep(varakozas)
-                    Shell("C:\Program Files\UltraVNC\vncviewer.exe " & IPP, vbMinimizedFocus)
+                    Shell("C:\Program Files\UltraVNC\vncviewer.exe " & szerver, vbMinimizedFocus)
                     Me.Close()
                 Case Else
                     ' Any other type only shows the message, and the form stays open.

@@ -7,7 +7,7 @@ Public Class vncsun
         InitializeComponent()
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim a = "cmd /C c:\ext\rsh.exe "
+        Dim rsh = "cmd /C c:\ext\rsh.exe "
         Dim ip = My.Settings.sundebian
         Dim user = " -l root "
         Dim cmd = "vnc "
@@ -15,7 +15,7 @@ Public Class vncsun
         Dim mac = LCase(Replace(Form1.mac, ":", ""))
         ' Only letters and digits reach the rsh command line.
         mac = New String((mac & "").Where(AddressOf Char.IsLetterOrDigit).ToArray())
-        Shell(a & ip & user & cmd & mac, vbHide)
+        Shell(rsh & ip & user & cmd & mac, vbHide)
         ' 1200 ms give the service time to start before the viewer connects.
         Threading.Thread.Sleep(varakozas)
         Shell("C:\Program Files\UltraVNC\vncviewer.exe " & ip, vbMinimizedFocus)
