@@ -125,30 +125,18 @@ Public Class Sunkilovo
         Dim dbs As String = ""
         Dim mac As String = ""
         Dim ipcim As String = ""
-        Dim scren As String = ""
         Dim dispid As String = ""
-        Dim NextPosition As Integer = 0
         Dim SplitLine As String = ""
-        Dim gepinf As String = ""
-        Dim osszpc As String = "1000"
 
-        Dim _user As String
         Dim options As String
         Dim shellcommand As String
         Dim remotehost As String
-        Dim id As String
-        Dim nn As Integer
         Dim listazo As String
-        Dim command2 As String
-        Dim command As String
 
         remotehost = My.Settings.sundebian
         shellcommand = "c:\ext\rsh.exe "
         options = " -l root "
-        _user = "x11vnc -auth /var/lib/gdm/:"
-        id = ".Xauth -display :"
         listazo = "/!WORK/melnezo/list.sh"
-        command = "rm /samba/sunlist.txt"
 
         ' Shell waits for list.sh to finish writing the list before the list file is opened. The
         ' pause below, 101 steps of 10 ms on the UI thread, follows it.
@@ -173,9 +161,6 @@ Public Class Sunkilovo
         Dim separators2(0) As Char
         separators2(0) = vbCr
         Dim lines2() As String = listazas.Split(separators2)
-
-        Dim tav As Integer
-        tav = 0
 
         ' ÖSZE teritjük a listázást, és továbbadjuk őket a MySql 
         Dim w_line As Integer = 0
@@ -368,15 +353,8 @@ Public Class Sunkilovo
     End Function
 
     Sub nyomtatas()
-        Dim shellcommand As String
-        Dim remotehost As String
-        Dim options As String
         Dim valasz As Integer
         Dim paraleld As String
-
-        options = " -l root "
-        remotehost = My.Settings.sundebian
-        shellcommand = "cmd /C c:\ext\rsh.exe "
 
         valasz = MsgBox("Újraindítod az UTPARALELLD szolgáltatást?", vbCritical + vbOKCancel + vbQuestion, "UTPARALELLD újraindítása")
         paraleld = "/!WORK/melnezo/paraleld.sh"

@@ -232,9 +232,6 @@ Public Class ZendaTiaVNC
     ''' Thin clients are reached through the relay host, with a 1200 ms pause before each start.
     ''' </summary>
     Sub sunvnc()
-        Dim vncs_dos As String = "cmd /C c:\ext\rsh.exe "
-        Dim vncs_t As String = " -l root "
-        Dim vncs_v As String = "vnc "
         Dim varakozas = 1200
         Threading.Thread.Sleep(varakozas)
         Dim vncviewer As New ProcessStartInfo

@@ -213,14 +213,12 @@ Public Class lekerdezes
 
     Private Sub DataGridView1_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDoubleClick
 
-        Dim tuzoltod As String = "PASSWORD_PLACEHOLDER"
         Dim vncmac As String
         Dim rshp As String
         Dim szerver As String
         Dim felhasznalo As String
         Dim vncparancs As String
         Dim varakozas As Integer
-        Dim vncprogs As String
 
         If geptipus2 = "SUN Kliens" Then
             vncsun.Show()
