@@ -167,11 +167,11 @@ Public Class Sunkilovo
         ' Stops one short of the end, skipping the text after the last CR. That piece is empty
         ' when the file ends with a line break.
         For w_line = 0 To lines2.Length - 2
-            SplitLine = lines2(w_line).ToString
+            SplitLine = lines2(w_line)
             ' Tab-separated fields. The limit of 4 keeps any further tabs inside the last field.
             ' Values(1) is not used.
             Dim Values() As String = Split(SplitLine, vbTab, 4)
-            dbs = Values(0).ToString
+            dbs = Values(0)
             ' Keeps the whole first field minus the "pseudo." prefix, including any leading line
             ' feed. vnc later reads its last 12 characters.
             mac = Replace(dbs, "pseudo.", "")
@@ -187,8 +187,8 @@ Public Class Sunkilovo
             ' A missing field or database row leaves its column empty, not the previous line's.
             ipcim = "" : dispid = ""
             telephely = "" : epulet = "" : emelet = "" : osztaly = "" : helyseg = "" : pcinf = ""
-            ipcim = Values(2).ToString
-            dispid = Values(3).ToString
+            ipcim = Values(2)
+            dispid = Values(3)
             '*** Mac összefűzés (a két féle megjelenítés miatt)
             mac3 = ""
             ' Builds a colon-separated address from the 12 hex digits, e.g. "0003ba1f2c4d" becomes

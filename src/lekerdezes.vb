@@ -262,10 +262,9 @@ Public Class lekerdezes
     End Sub
 
     Private Sub DataGridView1_ColumnHeaderMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.ColumnHeaderMouseClick
-        ' The string is compared with 0 by conversion, so only the first (Állapot) column matches.
-        ' lekerdez always adds exactly one row, so RemoveAt(0) clears it before the re-query pings
-        ' again.
-        If e.ColumnIndex.ToString() = 0 Then
+        ' Only the first (Állapot) column matches. lekerdez always adds exactly one row, so
+        ' RemoveAt(0) clears it before the re-query pings again.
+        If e.ColumnIndex = 0 Then
             DataGridView1.Rows.RemoveAt(0)
 
             DataGridView1.Update()
