@@ -234,20 +234,20 @@ Public Class ZendaTiaVNC
     Sub sunvnc()
         Dim varakozas = 1200
         Threading.Thread.Sleep(varakozas)
-        Dim vncviewer As New ProcessStartInfo
-        vncviewer.FileName = ("c:\Program Files\MelnezoSM\Work\rsh.exe ")
+        Dim folyamat As New ProcessStartInfo
+        folyamat.FileName = ("c:\Program Files\MelnezoSM\Work\rsh.exe ")
         ' The relay is sundebian, the same host the viewer connects to below. The MAC is sent
         ' lowercase without colons, so 00:1A:2B:3C:4D:5E becomes
         ' 001a2b3c4d5e.
-        vncviewer.Arguments = sundebian & "  -l root vnc " & LCase(Replace(mac2, ":", ""))
-        vncviewer.WindowStyle = ProcessWindowStyle.Hidden
-        System.Diagnostics.Process.Start(vncviewer)
+        folyamat.Arguments = sundebian & "  -l root vnc " & LCase(Replace(mac2, ":", ""))
+        folyamat.WindowStyle = ProcessWindowStyle.Hidden
+        System.Diagnostics.Process.Start(folyamat)
         ' The pause comes between the relay command and the viewer connecting to the relay.
         Threading.Thread.Sleep(varakozas)
-        vncviewer.FileName = ("C:\Program Files\UltraVNC\vncviewer.exe ")
-        vncviewer.Arguments = (sundebian)
-        vncviewer.WindowStyle = ProcessWindowStyle.Hidden
-        System.Diagnostics.Process.Start(vncviewer)
+        folyamat.FileName = ("C:\Program Files\UltraVNC\vncviewer.exe ")
+        folyamat.Arguments = (sundebian)
+        folyamat.WindowStyle = ProcessWindowStyle.Hidden
+        System.Diagnostics.Process.Start(folyamat)
         ipvolt = False
 
     End Sub
